@@ -1011,6 +1011,7 @@ Partial Class EasyRayMg
         '
         'DataGridView2
         '
+        Me.DataGridView2.AllowUserToAddRows = False
         Me.DataGridView2.AllowUserToOrderColumns = True
         Me.DataGridView2.AutoGenerateColumns = False
         Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -1266,6 +1267,7 @@ Partial Class EasyRayMg
         '
         'DataGridView3
         '
+        Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.AutoGenerateColumns = False
         Me.DataGridView3.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView3.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateAckDataGridViewTextBoxColumn1, Me.HourDataGridViewTextBoxColumn, Me.TotaluSVhDataGridViewTextBoxColumn, Me.MediauSVhDataGridViewTextBoxColumn, Me.MinuSVhDataGridViewTextBoxColumn, Me.MaxuSVhDataGridViewTextBoxColumn, Me.NumberElementsDataGridViewTextBoxColumn, Me.LatitudeDataGridViewTextBoxColumn1, Me.LongitudeDataGridViewTextBoxColumn1, Me.ZoneDataGridViewTextBoxColumn1})

@@ -4,12 +4,27 @@
 Partial Class EasyRayMg
 
     ''' <summary>
-    ''' Validates the child controls, so that their bindings write the text that the code put in
-    ''' them into the bound rows.
+    ''' Writes the text of each bound text box into its bound row, as their validation does on .NET.
     ''' </summary>
     Public Shadows Function Validate() As Boolean
-        Return ValidateChildren(ValidationConstraints.None)
+        WriteBoundText(Me)
+        Return True
     End Function
+
+    Private Sub WriteBoundText(parent As Control)
+        For Each child As Control In parent.Controls
+            If TypeOf child Is TextBox Then
+                For Each item As Binding In child.DataBindings
+                    ' Text that doesn't parse leaves the field as it is, as failed validation does.
+                    Try
+                        item.WriteValue()
+                    Catch ex As ArgumentException
+                    End Try
+                Next
+            End If
+            WriteBoundText(child)
+        Next
+    End Sub
 
     Private Sub GrayBindingSource_ListChanged(sender As Object, e As ComponentModel.ListChangedEventArgs) Handles GrayBindingSource.ListChanged
         If e.ListChangedType = ComponentModel.ListChangedType.ItemAdded Then GrayBindingSource.Position = e.NewIndex
