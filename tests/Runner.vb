@@ -157,7 +157,7 @@ Public Module Runner
 
     ''' <summary>
     ''' Answers the dialogs that open next, one reply each, in order: a reply names the button to
-    ''' click, after "text>" to type text into the dialog's first text field, or is "*close". The
+    ''' click, after "text>" to type text into the dialog's text field, or is "*close". The
     ''' texts of each answered dialog go into Seen.
     ''' </summary>
     Public Sub Answer(ParamArray replies() As String)
@@ -173,8 +173,14 @@ Public Module Runner
                 Dim controls As List(Of Control) = AllControls(dialog)
                 Seen.Add(dialog.Text & ": " & String.Join(" ", controls.OfType(Of Label).Select(Function(l) l.Text)))
                 If reply.Last() = "*close" Then dialog.Close() : Return
-                If reply.Length > 1 Then controls.First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = reply(0)
-                controls.OfType(Of Button).First(Function(b) b.Text = reply.Last()).PerformClick()
+                If reply.Length > 1 Then
+                    Dim field As Control = controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                    field = If(field, controls.OfType(Of TextBox).First())
+                    field.Text = reply(0)
+                End If
+                Dim button As Button = controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = reply.Last())
+                Check(button IsNot Nothing, "no button " & reply.Last() & " in " & Seen.Last() & ": " & String.Join(", ", controls.OfType(Of Button).Select(Function(b) b.Text)))
+                button.PerformClick()
             End Sub
         timer.Start()
     End Sub
