@@ -1,6 +1,7 @@
-' Stand-ins for two members of Mono's Windows Forms that don't do what .NET's do, which the buffer
-' rows rest on: ContainerControl.Validate is not implemented (it only prints so), and
-' BindingSource.AddNew leaves the position on the old row where .NET moves it to the new one.
+' Stand-ins for members of Mono's Windows Forms that don't do what .NET's do, which the buffer rows
+' rest on: ContainerControl.Validate is not implemented (it only prints so), BindingSource.AddNew
+' leaves the position on the old row where .NET moves it to the new one, and DataGridView shows a
+' committed new row twice.
 Partial Class EasyRayMg
 
     ''' <summary>
@@ -27,6 +28,15 @@ Partial Class EasyRayMg
     End Sub
 
     Private Sub GrayBindingSource_ListChanged(sender As Object, e As ComponentModel.ListChangedEventArgs) Handles GrayBindingSource.ListChanged
-        If e.ListChangedType = ComponentModel.ListChangedType.ItemAdded Then GrayBindingSource.Position = e.NewIndex
+        If e.ListChangedType = ComponentModel.ListChangedType.ItemAdded Then
+            GrayBindingSource.Position = e.NewIndex
+            Dim position As Integer = e.NewIndex
+            ' Mono's grid takes the second ItemAdded of the row, when it is committed, for another
+            ' row; read anew from the list, it shows each row once.
+            BeginInvoke(New MethodInvoker(Sub()
+                                              GrayBindingSource.ResetBindings(False)
+                                              GrayBindingSource.Position = position
+                                          End Sub))
+        End If
     End Sub
 End Class

@@ -31,11 +31,19 @@ Public Module DataTests
         Equal(0, Points(form.zg1).Length, "graph points")
     End Sub
 
-    Public Sub ArchiveTabShowsAllRowsOrOneZoneInTheUnit()
+    ''' <summary>
+    ''' The main form on tab 2, over the seeded archive.
+    ''' </summary>
+    Private Function ArchiveTab() As EasyRayWinApp.EasyRayMg
         SeedArchive()
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
         form.TabControl2.SelectedTab = form.TabPage2
         Handler(form, "TabPage2_enter")
+        Return form
+    End Function
+
+    Public Sub ArchiveTabShowsAllRowsOrOneZoneInTheUnit()
+        Dim form As EasyRayWinApp.EasyRayMg = ArchiveTab()
         Equal(4, form.DataGridView2.Rows.Count, "all rows")
         Equal({1, 3, 2, 4}, Points(form.zg2), "uSVh points")
         form.ComboBox2.SelectedIndex = form.ComboBox2.FindStringExact("Roma")
@@ -47,10 +55,7 @@ Public Module DataTests
     End Sub
 
     Public Sub DeleteSingleArchiveRowIsUndoneByAbortAndKeptByConfirm()
-        SeedArchive()
-        Dim form As EasyRayWinApp.EasyRayMg = StartForm()
-        form.TabControl2.SelectedTab = form.TabPage2
-        Handler(form, "TabPage2_enter")
+        Dim form As EasyRayWinApp.EasyRayMg = ArchiveTab()
         For Each button As Button In {form.ButtonAbortDeleteRecord, form.ButtonConfDeleteRecord}
             form.DataGridView2.CurrentCell = form.DataGridView2(0, 1)
             Answer("OK")
@@ -63,10 +68,7 @@ Public Module DataTests
     End Sub
 
     Public Sub DeleteAllArchiveRowsIsUndoneByAbortOrATabSwitchAndKeptByConfirm()
-        SeedArchive()
-        Dim form As EasyRayWinApp.EasyRayMg = StartForm()
-        form.TabControl2.SelectedTab = form.TabPage2
-        Handler(form, "TabPage2_enter")
+        Dim form As EasyRayWinApp.EasyRayMg = ArchiveTab()
         Answer("OK")
         form.ButtonAllDefRecord.PerformClick()
         Equal(0, form.DataGridView2.Rows.Count, "rows shown before ABORT")
