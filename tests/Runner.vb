@@ -84,6 +84,8 @@ Public Module Runner
     End Function
 
     Public Sub CloseAll()
+        Answering.ForEach(Sub(t) t.Stop())
+        Answering.Clear()
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             form.Close()
         Next
@@ -162,6 +164,7 @@ Public Module Runner
     ''' </summary>
     Public Sub Answer(ParamArray replies() As String)
         Dim timer As New Timer With {.Interval = 200}
+        Answering.Add(timer)
         Dim index As Integer = 0
         AddHandler timer.Tick,
             Sub()
@@ -186,6 +189,7 @@ Public Module Runner
     End Sub
 
     Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly Answering As New List(Of Timer)
 
     Private Function AllControls(parent As Control) As List(Of Control)
         Dim found As New List(Of Control)

@@ -50,7 +50,9 @@ Public Module SerialTests
         Check(Pump(3000, Function() form.ButtonReadDatalogger.Text = "Start Datalogger Read"), "the dump did not end")
         Dim rows As DataRow() = form.GrayDataDataSet.datalogger.Rows.Cast(Of DataRow).ToArray()
         Equal({15, 20, 30}, rows.Select(Function(r) r("cpm")), "records")
-        Equal({60.0, 60.0}, {CDate(rows(1)("TimeAck")) - CDate(rows(0)("TimeAck")), CDate(rows(2)("TimeAck")) - CDate(rows(1)("TimeAck"))}.Select(Function(d) d.TotalSeconds), "seconds between records")
+        ' Each record is stamped from the clock as it is parsed, so a second may tick between two.
+        Dim gaps As Double() = {1, 2}.Select(Function(i) (CDate(rows(i)("TimeAck")) - CDate(rows(i - 1)("TimeAck"))).TotalSeconds).ToArray()
+        Check(gaps.All(Function(g) g = 60 OrElse g = 61), "seconds between records: " & String.Join(" ", gaps))
         Equal({"3", "3", 3}, {form.TextBoxEOFRecord.Text, form.TextBoxNrecord.Text, form.ToolStripProgressBar1.Value}, "counters")
         Check(form.ButtonReadRealtimeData.Enabled AndAlso Not form.TextBox1.Text.Contains("CPM: 40;"), "buttons reset, live reading stripped")
     End Sub
