@@ -95,9 +95,9 @@ Public Module DataTests
         Dim hour10 As DataRow = form.GrayDataDataSet.QryRaggrupHouruSVh.Rows(0)
         Equal("10:00", hour10("hour"), "hour")
         Equal({6, 2, 1, 3, 3}, {"TotaluSVh", "MediauSVh", "MinuSVh", "MaxuSVh", "NumberElements"}.Select(Function(c) Math.Round(CDbl(hour10(c)), 4)), "hour 10, all zones")
-        For Each mode In {({"Media"}, {2, 4}), ({"Min"}, {1, 4}), ({"Max"}, {3, 4}), ({"Total"}, {6, 4})}
-            form.ComboModeTab3.SelectedIndex = form.ComboModeTab3.FindStringExact(mode.Item1(0))
-            Equal(mode.Item2, Points(form.zg3), mode.Item1(0) & " points")
+        For Each mode In {("Media", {2, 4}), ("Min", {1, 4}), ("Max", {3, 4}), ("Total", {6, 4})}
+            form.ComboModeTab3.SelectedIndex = form.ComboModeTab3.FindStringExact(mode.Item1)
+            Equal(mode.Item2, Points(form.zg3), mode.Item1 & " points")
         Next
         form.ComboBox1.SelectedIndex = form.ComboBox1.FindStringExact("Cagliari")
         Equal({3}, Points(form.zg3), "zone Cagliari totals")

@@ -30,13 +30,13 @@ Public Module ExportTests
         form.TextBoxInsOnlineNote.Text = "Cagliari"
         ReadDatalogger(form, 123, 246)
         Dim stamp As Date = CDate(form.GrayDataDataSet.datalogger.Rows(1)("TimeAck"))
-        For Each unit In {({"uSVh"}, {1.0, 2.0}), ({"CPM"}, {123.0, 246.0})}
-            form.ComboGraphZg1Unit.SelectedIndex = form.ComboGraphZg1Unit.FindStringExact(unit.Item1(0))
-            Answer(Path.GetFullPath(unit.Item1(0) & ".xls") & ">Save")
+        For Each unit In {("uSVh", {1.0, 2.0}), ("CPM", {123.0, 246.0})}
+            form.ComboGraphZg1Unit.SelectedIndex = form.ComboGraphZg1Unit.FindStringExact(unit.Item1)
+            Answer(Path.GetFullPath(unit.Item1 & ".xls") & ">Save")
             form.ButtonExportData1.PerformClick()
-            Dim cells As Dictionary(Of String, Object) = ReadCells(unit.Item1(0) & ".xls")
-            Equal({unit.Item1(0), "Date", "Time", "Zone"}, {cells("0,0"), cells("0,1"), cells("0,2"), cells("0,3")}, "header")
-            Equal(unit.Item2, {cells("1,0"), cells("2,0")}, unit.Item1(0) & " values")
+            Dim cells As Dictionary(Of String, Object) = ReadCells(unit.Item1 & ".xls")
+            Equal({unit.Item1, "Date", "Time", "Zone"}, {cells("0,0"), cells("0,1"), cells("0,2"), cells("0,3")}, "header")
+            Equal(unit.Item2, {cells("1,0"), cells("2,0")}, unit.Item1 & " values")
             Equal({stamp.ToString().Substring(0, 10), stamp.ToString("HH:mm"), "Cagliari"}, {cells("2,1"), cells("2,2"), cells("2,3")}, "date, time, zone")
         Next
         Dim files As Integer = Directory.GetFiles(".").Length

@@ -60,9 +60,9 @@ Public Module SerialTests
     Public Sub GraphUnitRedrawsTheBufferInThatUnit()
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
         ReadDatalogger(form, 123, 246)
-        For Each unit In {({"uSVh"}, {1.0, 2.0}), ({"mRh"}, {0.1139, 0.2278}), ({"Becq"}, {2.05, 4.1}), ({"CPM"}, {123.0, 246.0})}
-            form.ComboGraphZg1Unit.SelectedIndex = form.ComboGraphZg1Unit.FindStringExact(unit.Item1(0))
-            Equal(unit.Item2, Points(form.zg1), unit.Item1(0))
+        For Each unit In {("uSVh", {1.0, 2.0}), ("mRh", {0.1139, 0.2278}), ("Becq", {2.05, 4.1}), ("CPM", {123.0, 246.0})}
+            form.ComboGraphZg1Unit.SelectedIndex = form.ComboGraphZg1Unit.FindStringExact(unit.Item1)
+            Equal(unit.Item2, Points(form.zg1), unit.Item1)
         Next
     End Sub
 
