@@ -767,9 +767,10 @@ exit_sub:
     End Sub
 
     Private Sub TrackBar2_Scroll(sender As Object, e As EventArgs) Handles TrackBar2.Scroll
-        ' The label shows slider value times ftmultiplier, e.g. 25 × 0.1 shows 2.5. Str adds a
+        ' The threshold is slider value times ftmultiplier, e.g. 25 × 0.1 gives 2.5. Str adds a
         ' leading space for positive numbers.
-        LabelUSVTrigger.Text = Str(TrackBar2.Value * ftmultiplier)
+        SogliaAllarmeUsv = TrackBar2.Value * ftmultiplier
+        LabelUSVTrigger.Text = Str(SogliaAllarmeUsv)
     End Sub
 
     Private Sub CheckBoxTriggerRange1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxTriggerRange1.CheckedChanged

@@ -40,6 +40,18 @@ Public Module SerialTests
         Raise(form.CheckBoxTriggerRange1, "OnClick")
         Pump(2100)
         ReadOnline(form, "CPM: 123;")
+        Check(form.TimerAttuatoreTonoAllarmi.Enabled, "1 uSv/h is above 0.2 again")
+        form.TrackBar2.Value = 20
+        Raise(form.TrackBar2, "OnScroll")
+        Equal(" 2", form.LabelUSVTrigger.Text, "threshold on the slider")
+        Pump(2100)
+        ReadOnline(form, "CPM: 123;")
+        Check(Not form.TimerAttuatoreTonoAllarmi.Enabled, "1 uSv/h is below the slider's 2")
+        form.TrackBar2.Value = 5
+        Raise(form.TrackBar2, "OnScroll")
+        Pump(2100)
+        ReadOnline(form, "CPM: 123;")
+        Check(form.TimerAttuatoreTonoAllarmi.Enabled, "1 uSv/h is above the slider's 0.5")
         Raise(form.CheckBox1, "OnClick")
         Check(Not form.TimerAttuatoreTonoAllarmi.Enabled, "OFF stops the alarm")
     End Sub
