@@ -119,7 +119,7 @@ Namespace GrayDataDataSetTableAdapters
         ''' The same figures as the view, over one zone's archive rows.
         ''' </summary>
         Public Function FillBy(ByVal dataTable As DataTable, ByVal Zone As String) As Integer
-            Return FillWith(dataTable, "SELECT DateAck, strftime('%H:00', TimeAck) AS hour, SUM(uSVh) AS TotaluSVh, AVG(uSVh) AS MediauSVh, MIN(uSVh) AS MinuSVh, MAX(uSVh) AS MaxuSVh, COUNT(*) AS NumberElements, Latitude, Longitude, Zone FROM ArchivioGen WHERE Zone = ? GROUP BY DateAck, hour", Zone)
+            Return FillWith(dataTable, "SELECT date(DateAck) AS DateAck, strftime('%H:00', TimeAck) AS hour, SUM(uSVh) AS TotaluSVh, AVG(uSVh) AS MediauSVh, MIN(uSVh) AS MinuSVh, MAX(uSVh) AS MaxuSVh, COUNT(*) AS NumberElements, Latitude, Longitude, Zone FROM ArchivioGen WHERE Zone = ? GROUP BY date(DateAck), hour", Zone)
         End Function
     End Class
 

@@ -1,7 +1,8 @@
-' Stand-ins for members of Mono's Windows Forms that don't do what .NET's do, which the buffer rows
-' rest on: ContainerControl.Validate is not implemented (it only prints so), BindingSource.AddNew
+' Stand-ins for members of Mono's Windows Forms that don't do what .NET's do. The buffer rows rest
+' on three: ContainerControl.Validate is not implemented (it only prints so), BindingSource.AddNew
 ' leaves the position on the old row where .NET moves it to the new one, and DataGridView shows a
-' committed new row twice.
+' committed new row twice. The tabs rest on a fourth: Mono raises a tab page's Enter again at each
+' focus move inside the page.
 Partial Class EasyRayMg
 
     ''' <summary>
@@ -38,5 +39,26 @@ Partial Class EasyRayMg
                                               GrayBindingSource.Position = position
                                           End Sub))
         End If
+    End Sub
+End Class
+
+''' <summary>
+''' A tab page that raises Enter, as on .NET, only when focus comes into it from outside it: on a
+''' switch to its tab, or from outside the tab control.
+''' </summary>
+Public Class EnterFromOutsideTabPage
+    Inherits TabPage
+
+    Private hasFocus As Boolean
+
+    Protected Overrides Sub OnEnter(e As EventArgs)
+        If hasFocus Then Return
+        hasFocus = True
+        MyBase.OnEnter(e)
+    End Sub
+
+    Protected Overrides Sub OnLeave(e As EventArgs)
+        hasFocus = False
+        MyBase.OnLeave(e)
     End Sub
 End Class

@@ -38,7 +38,6 @@ Public Module DataTests
         SeedArchive()
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
         form.TabControl2.SelectedTab = form.TabPage2
-        Handler(form, "TabPage2_enter")
         Return form
     End Function
 
@@ -46,8 +45,10 @@ Public Module DataTests
         Dim form As EasyRayWinApp.EasyRayMg = ArchiveTab()
         Equal(4, form.DataGridView2.Rows.Count, "all rows")
         Equal({1, 3, 2, 4}, Points(form.zg2), "uSVh points")
+        form.ComboBox2.Focus()
         form.ComboBox2.SelectedIndex = form.ComboBox2.FindStringExact("Roma")
         Equal({369, 492}, form.GrayDataDataSet.ArchivioGen.Rows.Cast(Of DataRow).Select(Function(r) r("CPM")), "zone Roma")
+        form.ComboBoxYUnits.Focus()
         form.ComboBoxYUnits.SelectedIndex = 0
         Equal({369, 492}, Points(form.zg2), "CPM points")
         form.Button2.PerformClick()
@@ -57,7 +58,11 @@ Public Module DataTests
     Public Sub DeleteSingleArchiveRowIsUndoneByAbortAndKeptByConfirm()
         Dim form As EasyRayWinApp.EasyRayMg = ArchiveTab()
         For Each button As Button In {form.ButtonAbortDeleteRecord, form.ButtonConfDeleteRecord}
+            ' As a click does: the grid takes focus and the row, then DEL SINGLE takes focus.
+            form.DataGridView2.Focus()
             form.DataGridView2.CurrentCell = form.DataGridView2(0, 1)
+            form.ButtonDelDefRecord.Focus()
+            Pump(100)
             Answer("OK")
             form.ButtonDelDefRecord.PerformClick()
             Equal(3, form.DataGridView2.Rows.Count, "rows before " & button.Text)
@@ -74,10 +79,13 @@ Public Module DataTests
         Equal(0, form.DataGridView2.Rows.Count, "rows shown before ABORT")
         form.ButtonAbortDeleteRecord.PerformClick()
         Equal(4, form.DataGridView2.Rows.Count, "rows after ABORT")
-        Answer("OK")
-        form.ButtonAllDefRecord.PerformClick()
-        Handler(form, "TabPage3_enter")
-        Equal(4L, Scalar("SELECT COUNT(*) FROM ArchivioGen"), "rows after a switch to tab 3")
+        For Each page As TabPage In {form.TabPage3, form.TabPage1}
+            Answer("OK")
+            form.ButtonAllDefRecord.PerformClick()
+            form.TabControl2.SelectedTab = page
+            Check(Not form.ButtonAbortDeleteRecord.Visible AndAlso form.GrayDataDataSet.ArchivioGen.Rows.Count = 4, "rows after a switch to " & page.Text)
+            form.TabControl2.SelectedTab = form.TabPage2
+        Next
         Answer("Cancel")
         form.ButtonAllDefRecord.PerformClick()
         Equal(4, form.DataGridView2.Rows.Count, "rows after Cancel")
@@ -88,10 +96,16 @@ Public Module DataTests
     End Sub
 
     Public Sub HourlyFiguresForAllZonesOrOneInEachMode()
-        SeedArchive()
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
+        ' Readings in the buffer, stamped in both fields as online reading stamps them, saved with SAVE ALL.
+        For Each reading In {(123, "10:05", "Cagliari"), (369, "10:20", "Roma"), (246, "10:40", "Cagliari"), (492, "11:10", "Roma")}
+            Dim stamp As Date = Date.Parse("2026-12-15 " & reading.Item2)
+            form.GrayDataDataSet.datalogger.Rows.Add(reading.Item1, stamp, stamp, reading.Item3)
+        Next
+        Pump(200)
+        form.ButtonSaveData.PerformClick()
+        Check(Pump(5000, Function() form.ButtonSaveData.Enabled), "saving did not end")
         form.TabControl2.SelectedTab = form.TabPage3
-        Handler(form, "TabPage3_enter")
         Dim hour10 As DataRow = form.GrayDataDataSet.QryRaggrupHouruSVh.Rows(0)
         Equal("10:00", hour10("hour"), "hour")
         Equal({6, 2, 1, 3, 3}, {"TotaluSVh", "MediauSVh", "MinuSVh", "MaxuSVh", "NumberElements"}.Select(Function(c) Math.Round(CDbl(hour10(c)), 4)), "hour 10, all zones")
@@ -99,9 +113,13 @@ Public Module DataTests
             form.ComboModeTab3.SelectedIndex = form.ComboModeTab3.FindStringExact(mode.Item1)
             Equal(mode.Item2, Points(form.zg3), mode.Item1 & " points")
         Next
+        form.ComboBox1.Focus()
         form.ComboBox1.SelectedIndex = form.ComboBox1.FindStringExact("Cagliari")
         Equal({3}, Points(form.zg3), "zone Cagliari totals")
         Equal(2, CInt(form.GrayDataDataSet.QryRaggrupHouruSVh.Rows(0)("NumberElements")), "zone Cagliari count")
+        form.ComboModeTab3.Focus()
+        form.ComboModeTab3.SelectedIndex = form.ComboModeTab3.FindStringExact("Media")
+        Equal({1.5}, Points(form.zg3), "zone Cagliari means")
         form.Button1.PerformClick()
         Equal(2, form.GrayDataDataSet.QryRaggrupHouruSVh.Rows.Count, "hours after Reset")
     End Sub

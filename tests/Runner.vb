@@ -67,10 +67,10 @@ Public Module Runner
     ''' </summary>
     Public Sub SeedArchive()
         RunSql("INSERT INTO ArchivioGen (CPM, DateAck, TimeAck, uSVh, mRh, Becquerel, Latitude, Longitude, Zone) VALUES " &
-               "(123, '2026-12-15 00:00:00', '2026-12-15 10:05:00', 1, 0.1139, 2.05, '1', '0.1139', 'Cagliari'), " &
-               "(369, '2026-12-15 00:00:00', '2026-12-15 10:20:00', 3, 0.3417, 6.15, '3', '0.3417', 'Roma'), " &
-               "(246, '2026-12-15 00:00:00', '2026-12-15 10:40:00', 2, 0.2278, 4.1, '2', '0.2278', 'Cagliari'), " &
-               "(492, '2026-12-15 00:00:00', '2026-12-15 11:10:00', 4, 0.4556, 8.2, '4', '0.4556', 'Roma')")
+               "(123, '2026-12-15 10:05:00', '2026-12-15 10:05:00', 1, 0.1139, 2.05, '1', '0.1139', 'Cagliari'), " &
+               "(369, '2026-12-15 10:20:00', '2026-12-15 10:20:00', 3, 0.3417, 6.15, '3', '0.3417', 'Roma'), " &
+               "(246, '2026-12-15 10:40:00', '2026-12-15 10:40:00', 2, 0.2278, 4.1, '2', '0.2278', 'Cagliari'), " &
+               "(492, '2026-12-15 11:10:00', '2026-12-15 11:10:00', 4, 0.4556, 8.2, '4', '0.4556', 'Roma')")
     End Sub
 
     ''' <summary>
@@ -141,14 +141,6 @@ Public Module Runner
     ''' </summary>
     Public Sub Raise(control As Control, method As String, Optional e As EventArgs = Nothing)
         control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {If(e, EventArgs.Empty)})
-        Pump(100)
-    End Sub
-
-    ''' <summary>
-    ''' Runs a private event handler of the form.
-    ''' </summary>
-    Public Sub Handler(form As Form, name As String)
-        form.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
         Pump(100)
     End Sub
 
