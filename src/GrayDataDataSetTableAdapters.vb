@@ -111,15 +111,19 @@ Namespace GrayDataDataSetTableAdapters
     Public Class QryRaggrupHouruSVhTableAdapter
         Inherits TableAdapterBase
 
+        ' The archive's figures per date and hour; a zone's filter goes between the two parts.
+        Private Const SelectFigures As String = "SELECT date(DateAck) AS DateAck, strftime('%H:00', TimeAck) AS hour, SUM(uSVh) AS TotaluSVh, AVG(uSVh) AS MediauSVh, MIN(uSVh) AS MinuSVh, MAX(uSVh) AS MaxuSVh, COUNT(*) AS NumberElements, Latitude, Longitude, Zone FROM ArchivioGen"
+        Private Const GroupByHour As String = " GROUP BY date(DateAck), hour"
+
         Public Sub New()
-            MyBase.New("SELECT * FROM QryRaggrupHouruSVh")
+            MyBase.New(SelectFigures & GroupByHour)
         End Sub
 
         ''' <summary>
-        ''' The same figures as the view, over one zone's archive rows.
+        ''' The same figures over one zone's archive rows.
         ''' </summary>
         Public Function FillBy(ByVal dataTable As DataTable, ByVal Zone As String) As Integer
-            Return FillWith(dataTable, "SELECT date(DateAck) AS DateAck, strftime('%H:00', TimeAck) AS hour, SUM(uSVh) AS TotaluSVh, AVG(uSVh) AS MediauSVh, MIN(uSVh) AS MinuSVh, MAX(uSVh) AS MaxuSVh, COUNT(*) AS NumberElements, Latitude, Longitude, Zone FROM ArchivioGen WHERE Zone = ? GROUP BY date(DateAck), hour", Zone)
+            Return FillWith(dataTable, SelectFigures & " WHERE Zone = ?" & GroupByHour, Zone)
         End Function
     End Class
 

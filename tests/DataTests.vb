@@ -103,8 +103,7 @@ Public Module DataTests
             form.GrayDataDataSet.datalogger.Rows.Add(reading.Item1, stamp, stamp, reading.Item3)
         Next
         Pump(200)
-        form.ButtonSaveData.PerformClick()
-        Check(Pump(5000, Function() form.ButtonSaveData.Enabled), "saving did not end")
+        SaveAll(form)
         form.TabControl2.SelectedTab = form.TabPage3
         Dim hour10 As DataRow = form.GrayDataDataSet.QryRaggrupHouruSVh.Rows(0)
         Equal("10:00", hour10("hour"), "hour")

@@ -137,6 +137,14 @@ Public Module Runner
     End Sub
 
     ''' <summary>
+    ''' Clicks SAVE ALL and waits until the buffer is in the archive.
+    ''' </summary>
+    Public Sub SaveAll(form As EasyRayMg)
+        form.ButtonSaveData.PerformClick()
+        Check(Pump(5000, Function() form.ButtonSaveData.Enabled), "saving did not end")
+    End Sub
+
+    ''' <summary>
     ''' A user's click or double-click on a control, through its own On... method.
     ''' </summary>
     Public Sub Raise(control As Control, method As String, Optional e As EventArgs = Nothing)

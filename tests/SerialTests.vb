@@ -82,8 +82,7 @@ Public Module SerialTests
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
         form.TextBoxInsOnlineNote.Text = "Roma"
         ReadDatalogger(form, 123, 246, 369)
-        form.ButtonSaveData.PerformClick()
-        Check(Pump(5000, Function() form.ButtonSaveData.Enabled), "saving did not end")
+        SaveAll(form)
         Equal(3L, Scalar("SELECT COUNT(*) FROM ArchivioGen WHERE Zone = 'Roma'"), "archive rows")
         Equal({2.0, 0.2278, 4.1}, {"uSVh", "mRh", "Becquerel"}.Select(Function(c) Math.Round(CDbl(Scalar("SELECT " & c & " FROM ArchivioGen WHERE CPM = 246")), 4)), "converted values")
         Check(form.TabControl2.SelectedTab Is form.TabPage2 AndAlso form.zg2.GraphPane.Title.Text = "All Local Buffer is Saved", "tab 2 with its graph")
