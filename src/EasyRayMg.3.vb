@@ -25,6 +25,7 @@ Partial Public Class EasyRayMg
             ButtonConfDeleteRecord.Visible = True
             ButtonAbortDeleteRecord.Visible = True
             ButtonDelDefRecord.Enabled = False
+            ButtonAllDefRecord.Enabled = False
 
             ArchivioGenBindingSource.EndEdit()
             ' The connection opened here stays open after the handler returns. Only a commit or
@@ -54,12 +55,12 @@ Partial Public Class EasyRayMg
 
     Private Sub zg1_MouseDoubleClick(sender As Object, e As MouseEventArgs)
 
-        If zg1.Location.X - Me.Location.X > 10 Then
+        If zg1.Width < 1001 Then
             zg1.Location = Me.PointToClient(New Point(Me.Location.X + 10, Me.Location.Y + 40))
             zg1.Width = 1001
             zg1.Height = 450
         Else
-            If zg1.Location.X - Me.Location.X < 10 Then
+            If zg1.Width = 1001 Then
                 zg1.Location = Me.PointToClient(New Point(Me.Location.X + 562, Me.Location.Y + 72))
                 zg1.Width = 439
                 zg1.Height = 227
@@ -96,7 +97,7 @@ Partial Public Class EasyRayMg
         SaveFileDialog1.InitialDirectory = "\"
         SaveFileDialog1.DefaultExt = ".xls"
         SaveFileDialog1.Filter = "Excel importable files (*.xls)|*.xls"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim nomefile = SaveFileDialog1.FileName
         If nomefile <> "" Then
             ExportToExcelFileForTabPage1_2(nomefile, DataGridView1, DataloggerBindingSource, ComboGraphZg1Unit.Text)
@@ -107,12 +108,12 @@ Partial Public Class EasyRayMg
 
     Private Sub zg2_MouseDoubleClick1(sender As Object, e As MouseEventArgs) Handles zg2.MouseDoubleClick
 
-        If zg2.Location.Y - Me.Location.Y > 10 Then
+        If zg2.Width < 1001 Then
             zg2.Location = Me.PointToClient(New Point(Me.Location.X + 10, Me.Location.Y + 40))
             zg2.Width = 1001
             zg2.Height = 450
         Else
-            If zg2.Location.X - Me.Location.X < 10 Then
+            If zg2.Width = 1001 Then
                 ' PointToClient turns a screen point built from the form's position into client
                 ' coordinates for the control.
                 zg2.Location = Me.PointToClient(New Point(Me.Location.X + 15, Me.Location.Y + 280)) 'Il Y location è relativo alla Y del Form!
@@ -276,16 +277,15 @@ Partial Public Class EasyRayMg
 
     ''' <summary>
     ''' Double-click toggles between an enlarged layout (1001 x 450) and the docked layout. The
-    ''' offset from the form's screen position tells the two apart, and an offset of exactly 10
-    ''' matches neither branch, so nothing changes.
+    ''' graph's width tells the two apart.
     ''' </summary>
     Private Sub zg3_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles zg3.MouseDoubleClick
-        If zg3.Location.Y - Me.Location.Y > 10 Then
+        If zg3.Width < 1001 Then
             zg3.Location = Me.PointToClient(New Point(Me.Location.X + 10, Me.Location.Y + 40))
             zg3.Width = 1001
             zg3.Height = 450
         Else
-            If zg3.Location.X - Me.Location.X < 10 Then
+            If zg3.Width = 1001 Then
                 zg3.Location = Me.PointToClient(New Point(Me.Location.X + 5, Me.Location.Y + 274)) 'Il Y location è relativo alla Y del Form!
                 zg3.Width = 874
                 zg3.Height = 228
@@ -354,14 +354,14 @@ Partial Public Class EasyRayMg
         PrintDialog1.Document = PrintDocument1
         PrintDialog1.ShowDialog()
 
-        PrintDocument1.DefaultPageSettings = PrintDialog1.PrinterSettings.DefaultPageSettings
-
         ' PrintDocument1 is a WithEvents field, which Handles requires. Assigning the graph's own
         ' PrintDocument moves PrintDocument1_PrintPage onto that document, so the form caption is
-        ' drawn on the graph page too.
+        ' drawn on the graph page too. The printer and page chosen in the dialog go with it.
         If TabControl2.SelectedTab Is TabPage1 Then PrintDocument1 = zg1.PrintDocument
         If TabControl2.SelectedTab Is TabPage2 Then PrintDocument1 = zg2.PrintDocument
         If TabControl2.SelectedTab Is TabPage3 Then PrintDocument1 = zg3.PrintDocument
+        PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
+        PrintDocument1.DefaultPageSettings = PrintDialog1.PrinterSettings.DefaultPageSettings
 
 
         PrintPreviewDialog1.Document = PrintDocument1
@@ -434,7 +434,7 @@ Partial Public Class EasyRayMg
     ''' </summary>
     Sub ExportToExcelFileForTabPage1_2(ByVal NomeFileToWrite As String, ByVal DataGridViewID As DataGridView, ByVal bindingsource As BindingSource, ByVal Yunits As String)
 
-        Dim Wstream As New FileStream(NomeFileToWrite, FileMode.OpenOrCreate)
+        Dim Wstream As New FileStream(NomeFileToWrite, FileMode.Create)
         Dim wExcel As New ExcelWriter(Wstream)
 
         wExcel.BeginWrite()
@@ -558,12 +558,12 @@ Partial Public Class EasyRayMg
         Label16.Visible = False
         TextBoxSettings.Visible = False
 
-        If zg1.Location.X - Me.Location.X > 10 Then
+        If zg1.Width < 1001 Then
             zg1.Location = Me.PointToClient(New Point(Me.Location.X + 10, Me.Location.Y + 40))
             zg1.Width = 1001
             zg1.Height = 450
         Else
-            If zg1.Location.X - Me.Location.X < 10 Then
+            If zg1.Width = 1001 Then
                 zg1.Location = Me.PointToClient(New Point(Me.Location.X + 562, Me.Location.Y + 72))
                 zg1.Width = 439
                 zg1.Height = 227

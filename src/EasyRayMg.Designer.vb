@@ -267,7 +267,6 @@ Partial Class EasyRayMg
         'LabelMsgGraphZg1
         '
         Me.LabelMsgGraphZg1.AutoSize = True
-        Me.LabelMsgGraphZg1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.GrayBindingSource, "TimeAck", True, System.Windows.Forms.DataSourceUpdateMode.OnValidation, Nothing, "t"))
         Me.LabelMsgGraphZg1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelMsgGraphZg1.ForeColor = System.Drawing.Color.MidnightBlue
         Me.LabelMsgGraphZg1.Location = New System.Drawing.Point(678, 144)

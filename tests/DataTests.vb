@@ -77,6 +77,7 @@ Public Module DataTests
         Answer("OK")
         form.ButtonAllDefRecord.PerformClick()
         Equal(0, form.DataGridView2.Rows.Count, "rows shown before ABORT")
+        Check(Not form.ButtonAllDefRecord.Enabled, "DEL ALL again while the delete is pending")
         form.ButtonAbortDeleteRecord.PerformClick()
         Equal(4, form.DataGridView2.Rows.Count, "rows after ABORT")
         For Each page As TabPage In {form.TabPage3, form.TabPage1}

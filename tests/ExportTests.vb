@@ -21,6 +21,7 @@ Public Module ExportTests
                 If type = &H203 Then cells(cell) = BitConverter.ToDouble(data, 6)
                 If type = &H204 Then cells(cell) = Text.Encoding.ASCII.GetString(data, 8, BitConverter.ToUInt16(data, 6))
             Loop
+            Equal(reader.BaseStream.Length, reader.BaseStream.Position, "end of file after EOF")
         End Using
         Return cells
     End Function
@@ -30,15 +31,18 @@ Public Module ExportTests
         form.TextBoxInsOnlineNote.Text = "Cagliari"
         ReadDatalogger(form, 123, 246)
         Dim stamp As Date = CDate(form.GrayDataDataSet.datalogger.Rows(1)("TimeAck"))
+        File.WriteAllBytes("uSVh.xls", New Byte(9999) {})
         For Each unit In {("uSVh", {1.0, 2.0}), ("CPM", {123.0, 246.0})}
             form.ComboGraphZg1Unit.SelectedIndex = form.ComboGraphZg1Unit.FindStringExact(unit.Item1)
-            Answer(Path.GetFullPath(unit.Item1 & ".xls") & ">Save")
+            ' The uSVh file stands there already, longer than the export: the dialog asks to overwrite it.
+            Answer({Path.GetFullPath(unit.Item1 & ".xls") & ">Save", "OK"}.Take(If(unit.Item1 = "uSVh", 2, 1)).ToArray())
             form.ButtonExportData1.PerformClick()
             Dim cells As Dictionary(Of String, Object) = ReadCells(unit.Item1 & ".xls")
             Equal({unit.Item1, "Date", "Time", "Zone"}, {cells("0,0"), cells("0,1"), cells("0,2"), cells("0,3")}, "header")
             Equal(unit.Item2, {cells("1,0"), cells("2,0")}, unit.Item1 & " values")
             Equal({stamp.ToString().Substring(0, 10), stamp.ToString("HH:mm"), "Cagliari"}, {cells("2,1"), cells("2,2"), cells("2,3")}, "date, time, zone")
         Next
+        File.Delete("CPM.xls")
         Dim files As Integer = Directory.GetFiles(".").Length
         Answer("Cancel")
         form.ButtonExportData1.PerformClick()
@@ -55,6 +59,7 @@ Public Module ExportTests
         Check(Not Seen(2).StartsWith("Print Graphics") AndAlso Seen(3).StartsWith("Print Graphics"), "a long title is asked for again")
         Check(form.zg1.GraphPane.Title.Text.StartsWith("Radon"), "zg1 title: " & form.zg1.GraphPane.Title.Text)
         Check(form.PrintPreviewDialog1.Document Is form.zg1.PrintDocument, "preview of zg1")
+        Check(form.zg1.PrintDocument.PrinterSettings Is form.PrintDialog1.PrinterSettings, "the print dialog's settings on zg1")
         form.TabControl2.SelectedTab = form.TabPage3
         Answer("Radon>OK", "OK", "*close")
         form.PrintGraphicsToolStripMenuItem.PerformClick()

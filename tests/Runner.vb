@@ -183,7 +183,8 @@ Public Module Runner
                 End If
                 Dim button As Button = controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = reply.Last())
                 Check(button IsNot Nothing, "no button " & reply.Last() & " in " & Seen.Last() & ": " & String.Join(", ", controls.OfType(Of Button).Select(Function(b) b.Text)))
-                button.PerformClick()
+                ' Clicked after this tick returns, so that the next tick can answer a box that the click opens.
+                dialog.BeginInvoke(New Action(AddressOf button.PerformClick))
             End Sub
         timer.Start()
     End Sub
@@ -209,6 +210,6 @@ Public Module Runner
             expected = String.Join(" ", CType(expected, IEnumerable).Cast(Of Object))
             actual = String.Join(" ", CType(actual, IEnumerable).Cast(Of Object))
         End If
-        If Not Object.Equals(expected, actual) Then Throw New Exception(what & ": expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")
+        If Not Object.Equals(expected, actual) Then Throw New Exception(what & ": expected <" & expected.ToString() & "> but was <" & actual.ToString() & ">")
     End Sub
 End Module

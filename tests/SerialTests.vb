@@ -21,6 +21,11 @@ Public Module SerialTests
         ReadOnline(form, "CPM: 696;")
         row = form.GrayDataDataSet.datalogger.Rows(1)
         Equal({696, 2.0, 0.2175}, {row("cpm"), row("uSvh"), row("mRh")}, "reading, model Pancake 7317")
+        ' Past midnight the clock's seconds restart, below those of the last reading kept.
+        Dim lastKept As Reflection.FieldInfo = GetType(EasyRayWinApp.EasyRayMg).GetField("IniTimerRxOnline", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        lastKept.SetValue(form, Convert.ChangeType(DateAndTime.Timer + 60, lastKept.FieldType))
+        ReadOnline(form, "CPM: 696;")
+        Equal(3, form.GrayDataDataSet.datalogger.Rows.Count, "rows after a reading past midnight")
     End Sub
 
     Public Sub AlarmTimerRunsAboveTheThresholdAndStopsBelowItOrWhenOff()
@@ -80,6 +85,8 @@ Public Module SerialTests
 
     Public Sub SaveAllPutsEveryBufferRowIntoTheArchive()
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
+        form.ButtonSaveData.PerformClick()
+        Check(Pump(500, Function() form.ButtonSaveData.Enabled AndAlso form.ButtonReadRealtimeData.Enabled), "buttons after SAVE ALL of an empty buffer")
         form.TextBoxInsOnlineNote.Text = "Roma"
         ReadDatalogger(form, 123, 246, 369)
         SaveAll(form)

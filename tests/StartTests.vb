@@ -19,13 +19,15 @@ Public Module StartTests
 
     Public Sub DoubleClickEnlargesEachGraphAndDocksItAgain()
         Dim form As EasyRayWinApp.EasyRayMg = StartForm()
-        form.Location = New Point(100, 100)
-        For Each graph As ZedGraph.ZedGraphControl In {form.zg1, form.zg2, form.zg3}
-            Dim docked As Integer = If(graph Is form.zg1, 439, 874)
-            Raise(graph, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
-            Equal(New Size(1001, 450), graph.Size, graph.Name & " enlarged")
-            Raise(graph, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
-            Equal(docked, graph.Width, graph.Name & " docked")
+        For Each place As Point In {New Point(100, 100), New Point(700, 300)}
+            form.Location = place
+            For Each graph As ZedGraph.ZedGraphControl In {form.zg1, form.zg2, form.zg3}
+                Dim docked As Integer = If(graph Is form.zg1, 439, 874)
+                Raise(graph, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                Equal(New Size(1001, 450), graph.Size, graph.Name & " enlarged at " & place.ToString())
+                Raise(graph, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                Equal(docked, graph.Width, graph.Name & " docked at " & place.ToString())
+            Next
         Next
     End Sub
 
