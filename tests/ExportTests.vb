@@ -34,8 +34,9 @@ Public Module ExportTests
         File.WriteAllBytes("uSVh.xls", New Byte(9999) {})
         For Each unit In {("uSVh", {1.0, 2.0}), ("CPM", {123.0, 246.0})}
             form.ComboGraphZg1Unit.SelectedIndex = form.ComboGraphZg1Unit.FindStringExact(unit.Item1)
-            ' The uSVh file stands there already, longer than the export: the dialog asks to overwrite it.
-            Answer({Path.GetFullPath(unit.Item1 & ".xls") & ">Save", "OK"}.Take(If(unit.Item1 = "uSVh", 2, 1)).ToArray())
+            ' The dialog asks before it overwrites a file, as it does uSVh.xls, which is longer than the export.
+            Dim target As String = Path.GetFullPath(unit.Item1 & ".xls")
+            Answer(If(File.Exists(target), {target & ">Save", "OK"}, {target & ">Save"}))
             form.ButtonExportData1.PerformClick()
             Dim cells As Dictionary(Of String, Object) = ReadCells(unit.Item1 & ".xls")
             Equal({unit.Item1, "Date", "Time", "Zone"}, {cells("0,0"), cells("0,1"), cells("0,2"), cells("0,3")}, "header")
