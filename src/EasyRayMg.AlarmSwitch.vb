@@ -1,8 +1,4 @@
 Partial Public Class EasyRayMg
-    Inherits System.Windows.Forms.Form
-
-    'Richiesto da Progettazione Windows Form
-
     Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
 
     End Sub

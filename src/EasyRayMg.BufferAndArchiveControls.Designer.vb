@@ -1,6 +1,4 @@
 Partial Class EasyRayMg
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents GrayDataDataSet As EasyRayWinApp.GrayDataDataSet

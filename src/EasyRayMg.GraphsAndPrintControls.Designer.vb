@@ -1,6 +1,4 @@
 Partial Class EasyRayMg
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents ComboBoxYUnits As System.Windows.Forms.ComboBox
     Friend WithEvents Label8 As System.Windows.Forms.Label

@@ -1,6 +1,4 @@
 Partial Class EasyRayMg
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents zg1 As ZedGraph.ZedGraphControl
     Friend WithEvents TextBoxSettings As System.Windows.Forms.TextBox
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox

@@ -2,8 +2,6 @@ Imports System.IO
 Imports ZedGraph
 
 Partial Public Class EasyRayMg
-    Inherits Form
-
     ''' <summary>
     ''' Asks for confirmation, then deletes every archive record inside an open transaction. The
     ''' delete stays pending until the confirm button commits it, or the abort button or a switch to
