@@ -27,14 +27,14 @@ Partial Public Class EasyRayMg
     Private Sub CheckBox1_Click(sender As Object, e As EventArgs) Handles CheckBox1.Click
 
         If CheckBox1.CheckState = CheckState.Checked Then
-            CheckBox1.Text() = "Alarm ON"
+            CheckBox1.Text = "Alarm ON"
             TrackBar2.Enabled = True
             FlagAllarmiSoglia = True
             CheckBoxTriggerRange1.Enabled = True
             CheckBoxTriggerRange2.Enabled = True
             CheckBoxTriggerRange3.Enabled = True
         ElseIf CheckBox1.CheckState = CheckState.Unchecked Then
-            CheckBox1.Text() = "Alarm OFF"
+            CheckBox1.Text = "Alarm OFF"
             ' Stopping the tone timer silences an alarm already sounding the moment the alarm is
             ' switched off.
             TimerAttuatoreTonoAllarmi.Enabled = False

@@ -8,15 +8,11 @@ Partial Public Class EasyRayMg
     ''' tab 1 or 3 rolls it back.
     ''' </summary>
     Private Sub ButtonAllDefRecord_Click(sender As Object, e As EventArgs) Handles ButtonAllDefRecord.Click
-        Dim msgValue, i As Integer
-        msgValue = 1
         myconn = ArchivioGenTableAdapter.Connection
         mycommand.Connection = myconn
 
-        ' MsgBox returns 1 (MsgBoxResult.Ok) only for OK, so Cancel or closing the box leaves the
-        ' archive untouched.
-        i = MsgBox("confirm Delete ?", MsgBoxStyle.OkCancel, "Delete All Record")
-        If i = msgValue Then
+        ' Cancel or closing the box leaves the archive untouched.
+        If MsgBox("confirm Delete ?", MsgBoxStyle.OkCancel, "Delete All Record") = MsgBoxResult.Ok Then
 
             ' While the confirm and abort buttons are visible, the other handlers treat the
             ' transaction as pending and the connection as open.
@@ -213,11 +209,8 @@ Partial Public Class EasyRayMg
 
             kd = 1
             Dim tTime = DataGridView3.Item(kd, i).Value.ToString
-            Dim lTime As Integer = tTime.Length
 
-            Dim DateTime1 As Date
-            DateTime1 = Date.Now
-            Dim Hm1 As String = DateTime1.ToString()
+            Dim Hm1 As String = Date.Now.ToString()
             ' Scanning the current time's text from position 7 finds the culture's time separator.
             ' Seconds are then appended with it so Date.Parse accepts the string, e.g. "14:05"
             ' becomes "14:05:00". If both separators occur, "." wins because it is tested last.
@@ -234,13 +227,9 @@ Partial Public Class EasyRayMg
 
             Dim tDateTime1 As Date
             tDateTime1 = Date.Parse(stTotT)
-            Dim dbuttDataTime As Double
 
-            ' ZedGraph date axes take OLE Automation date numbers. A new Date from the same ticks
-            ' keeps the parsed value.
-            dbuttDataTime = New Date(tDateTime1.Ticks).ToOADate
-
-            GraphXvalue = dbuttDataTime
+            ' ZedGraph date axes take OLE Automation date numbers.
+            GraphXvalue = tDateTime1.ToOADate
             ' Only these four mode texts select a column. Any other text leaves tUnits at its
             ' value from the previous row, or 0 on the first row.
             Select Case ModeTab3
@@ -490,7 +479,6 @@ Partial Public Class EasyRayMg
             wExcel.WriteCell(i + 1, 2, tTime)
             Dim tDateTime1 As Date
             tDateTime1 = Date.Parse(tData & " " & tTime)
-            Dim dbuttDataTime As Double = New Date(tDateTime1.Ticks).ToOADate
             '---------------------------------------------------------------------
             ' COLUMN 3
             Dim tZona As String
