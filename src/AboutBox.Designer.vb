@@ -19,10 +19,10 @@ Partial Class AboutBox
 
     Friend WithEvents TableLayoutPanel As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents LogoPictureBox As System.Windows.Forms.PictureBox
-    Friend WithEvents LabelCompanyNm As System.Windows.Forms.Label
+    Friend WithEvents LabelCompanyName As System.Windows.Forms.Label
     Friend WithEvents TextBoxDescription As System.Windows.Forms.TextBox
     Friend WithEvents OKButton As System.Windows.Forms.Button
-    Friend WithEvents LabelCopyr As System.Windows.Forms.Label
+    Friend WithEvents LabelCopyright As System.Windows.Forms.Label
 
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
     'Può essere modificata in Progettazione Windows Form.  
@@ -32,11 +32,11 @@ Partial Class AboutBox
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AboutBox))
         Me.TableLayoutPanel = New System.Windows.Forms.TableLayoutPanel()
         Me.LogoPictureBox = New System.Windows.Forms.PictureBox()
-        Me.LabelCopyr = New System.Windows.Forms.Label()
-        Me.LabelCompanyNm = New System.Windows.Forms.Label()
+        Me.LabelCopyright = New System.Windows.Forms.Label()
+        Me.LabelCompanyName = New System.Windows.Forms.Label()
         Me.TextBoxDescription = New System.Windows.Forms.TextBox()
         Me.OKButton = New System.Windows.Forms.Button()
-        Me.Labelver = New System.Windows.Forms.Label()
+        Me.LabelVersion = New System.Windows.Forms.Label()
         Me.LabelProductName = New System.Windows.Forms.Label()
         Me.TableLayoutPanel.SuspendLayout()
         CType(Me.LogoPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -48,11 +48,11 @@ Partial Class AboutBox
         Me.TableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 38.31579!))
         Me.TableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 61.68421!))
         Me.TableLayoutPanel.Controls.Add(Me.LogoPictureBox, 0, 0)
-        Me.TableLayoutPanel.Controls.Add(Me.LabelCopyr, 1, 2)
-        Me.TableLayoutPanel.Controls.Add(Me.LabelCompanyNm, 1, 3)
+        Me.TableLayoutPanel.Controls.Add(Me.LabelCopyright, 1, 2)
+        Me.TableLayoutPanel.Controls.Add(Me.LabelCompanyName, 1, 3)
         Me.TableLayoutPanel.Controls.Add(Me.TextBoxDescription, 1, 4)
         Me.TableLayoutPanel.Controls.Add(Me.OKButton, 1, 5)
-        Me.TableLayoutPanel.Controls.Add(Me.Labelver, 1, 1)
+        Me.TableLayoutPanel.Controls.Add(Me.LabelVersion, 1, 1)
         Me.TableLayoutPanel.Controls.Add(Me.LabelProductName, 1, 0)
         Me.TableLayoutPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel.Location = New System.Drawing.Point(9, 9)
@@ -79,29 +79,29 @@ Partial Class AboutBox
         Me.LogoPictureBox.TabIndex = 0
         Me.LogoPictureBox.TabStop = False
         '
-        'LabelCopyr
+        'LabelCopyright
         '
-        Me.LabelCopyr.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.LabelCopyr.Location = New System.Drawing.Point(187, 62)
-        Me.LabelCopyr.Margin = New System.Windows.Forms.Padding(6, 0, 3, 0)
-        Me.LabelCopyr.MaximumSize = New System.Drawing.Size(0, 17)
-        Me.LabelCopyr.Name = "LabelCopyr"
-        Me.LabelCopyr.Size = New System.Drawing.Size(285, 17)
-        Me.LabelCopyr.TabIndex = 0
-        Me.LabelCopyr.Text = "Copyright (c)"
-        Me.LabelCopyr.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.LabelCopyright.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LabelCopyright.Location = New System.Drawing.Point(187, 62)
+        Me.LabelCopyright.Margin = New System.Windows.Forms.Padding(6, 0, 3, 0)
+        Me.LabelCopyright.MaximumSize = New System.Drawing.Size(0, 17)
+        Me.LabelCopyright.Name = "LabelCopyright"
+        Me.LabelCopyright.Size = New System.Drawing.Size(285, 17)
+        Me.LabelCopyright.TabIndex = 0
+        Me.LabelCopyright.Text = "Copyright (c)"
+        Me.LabelCopyright.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LabelCompanyNm
+        'LabelCompanyName
         '
-        Me.LabelCompanyNm.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.LabelCompanyNm.Location = New System.Drawing.Point(187, 93)
-        Me.LabelCompanyNm.Margin = New System.Windows.Forms.Padding(6, 0, 3, 0)
-        Me.LabelCompanyNm.MaximumSize = New System.Drawing.Size(0, 17)
-        Me.LabelCompanyNm.Name = "LabelCompanyNm"
-        Me.LabelCompanyNm.Size = New System.Drawing.Size(285, 17)
-        Me.LabelCompanyNm.TabIndex = 0
-        Me.LabelCompanyNm.Text = "Officina Esempio Srl"
-        Me.LabelCompanyNm.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.LabelCompanyName.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LabelCompanyName.Location = New System.Drawing.Point(187, 93)
+        Me.LabelCompanyName.Margin = New System.Windows.Forms.Padding(6, 0, 3, 0)
+        Me.LabelCompanyName.MaximumSize = New System.Drawing.Size(0, 17)
+        Me.LabelCompanyName.Name = "LabelCompanyName"
+        Me.LabelCompanyName.Size = New System.Drawing.Size(285, 17)
+        Me.LabelCompanyName.TabIndex = 0
+        Me.LabelCompanyName.Text = "Officina Esempio Srl"
+        Me.LabelCompanyName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'TextBoxDescription
         '
@@ -127,14 +127,14 @@ Partial Class AboutBox
         Me.OKButton.TabIndex = 0
         Me.OKButton.Text = "&OK"
         '
-        'Labelver
+        'LabelVersion
         '
-        Me.Labelver.AutoSize = True
-        Me.Labelver.Location = New System.Drawing.Point(184, 31)
-        Me.Labelver.Name = "Labelver"
-        Me.Labelver.Size = New System.Drawing.Size(42, 13)
-        Me.Labelver.TabIndex = 1
-        Me.Labelver.Text = "Version"
+        Me.LabelVersion.AutoSize = True
+        Me.LabelVersion.Location = New System.Drawing.Point(184, 31)
+        Me.LabelVersion.Name = "LabelVersion"
+        Me.LabelVersion.Size = New System.Drawing.Size(42, 13)
+        Me.LabelVersion.TabIndex = 1
+        Me.LabelVersion.Text = "Version"
         '
         'LabelProductName
         '
@@ -166,7 +166,7 @@ Partial Class AboutBox
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents Labelver As System.Windows.Forms.Label
+    Friend WithEvents LabelVersion As System.Windows.Forms.Label
     Friend WithEvents LabelProductName As System.Windows.Forms.Label
 
 End Class

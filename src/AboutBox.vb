@@ -11,9 +11,9 @@ Public NotInheritable Class AboutBox
         Me.Text = String.Format("Informazioni su {0}", ApplicationTitle)
         ' Initialize all of the text displayed on the About Box.
         Me.LabelProductName.Text = My.Application.Info.ProductName
-        Me.Labelver.Text = String.Format("Versione {0}", My.Application.Info.Version.ToString)
-        Me.LabelCopyr.Text = My.Application.Info.Copyright
-        Me.LabelCompanyNm.Text = My.Application.Info.CompanyName
+        Me.LabelVersion.Text = String.Format("Versione {0}", My.Application.Info.Version.ToString)
+        Me.LabelCopyright.Text = My.Application.Info.Copyright
+        Me.LabelCompanyName.Text = My.Application.Info.CompanyName
         Me.TextBoxDescription.Text = My.Application.Info.Description
     End Sub
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The start, the graphs' double-click, About and Exit (jobs 1, 14, 16, 17).
+''' The start, the graphs' double-click, About and Exit.
 ''' </summary>
 Public Module StartTests
 
@@ -39,9 +39,9 @@ Public Module StartTests
         Check(about.Visible, "About is shown")
         Equal("Informazioni su EasyRay", about.Text, "title")
         Equal("EasyRay", about.LabelProductName.Text, "product")
-        Equal("Versione 1.1.0.0", about.Labelver.Text, "version")
-        Equal("Copyright © EasyRay developers 2026", about.LabelCopyr.Text, "copyright")
-        Equal("EasyRay developers", about.LabelCompanyNm.Text, "company")
+        Equal("Versione 1.1.0.0", about.LabelVersion.Text, "version")
+        Equal("Copyright © EasyRay developers 2026", about.LabelCopyright.Text, "copyright")
+        Equal("EasyRay developers", about.LabelCompanyName.Text, "company")
         Check(about.TextBoxDescription.Text.StartsWith("Reads a MiniGeiger"), "description")
         Check(about.LogoPictureBox.Image IsNot Nothing, "logo")
         about.OKButton.PerformClick()
