@@ -446,11 +446,11 @@ Partial Public Class EasyRayMg
                 Case "uSVh"
                     ' uSVh = CPM / 123, e.g. 246 CPM gives 2 uSv/h. All conversions are rounded to
                     ' 4 decimals.
-                    tCount = toCpm / 123
+                    tCount = toCpm / FtConVCpmUSvLND712M4011
                     tCount = Math.Round(tCount, 4)
                 Case "mRh"
                     ' mRh = CPM / 1080, e.g. 540 CPM gives 0.5.
-                    tCount = toCpm / (60 * 18)
+                    tCount = toCpm / FtConVCpmMRhLND712M4011
                     tCount = Math.Round(tCount, 4)
                 Case "Becq"
                     ' Becq = CPM / 60, i.e. counts per second, e.g. 120 CPM gives 2.
