@@ -22,10 +22,6 @@ Partial Public Class EasyRayMg
     Private latitudine As String
     Private longitudine As String
 
-    ''' <summary>
-    ''' At class level, Dim means Private, so these four fields have the same access as the Private
-    ''' fields above them.
-    ''' </summary>
     Dim CpmRxOnline As Integer
     ' variable of printing---------------------------------
     Private mPrintBitMap As Bitmap

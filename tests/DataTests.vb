@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The sensor model, the buffer's deletes and the archive: view, deletes in a transaction, and the
-''' hourly figures (jobs 2, 7, 10, 11, 12, 13).
+''' hourly figures.
 ''' </summary>
 Public Module DataTests
 

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The XLS export of the buffer (job 9) and the print of the graphs (job 15).
+''' The XLS export of the buffer and the print of the graphs.
 ''' </summary>
 Public Module ExportTests
 

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' What the counter sends: online readings, the alarm, the datalogger dump, the graph's unit and
-''' SAVE ALL (jobs 3, 4, 5, 6, 8).
+''' SAVE ALL.
 ''' </summary>
 Public Module SerialTests
 
