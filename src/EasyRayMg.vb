@@ -41,7 +41,7 @@ Partial Public Class EasyRayMg
 
 
     ' number of records read from the Datalogger
-    ' Conversion factor between uSv/h and CPM, depending on the sensor type
+    ' The alarm threshold in uSv/h is the slider's value times this multiplier
     Private ftmultiplier As Double
     Private SogliaAllarmeUsv As Double
 
