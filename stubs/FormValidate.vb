@@ -2,8 +2,17 @@
 ' on three: ContainerControl.Validate is not implemented (it only prints so), BindingSource.AddNew
 ' leaves the position on the old row where .NET moves it to the new one, and DataGridView shows a
 ' committed new row twice. The tabs rest on a fourth: Mono raises a tab page's Enter again at each
-' focus move inside the page.
+' focus move inside the page. Exit rests on a fifth: Mono's Form validates every child when it
+' closes and stays open if one fails, as a datalogger row's empty uSvh and mRh do; .NET's validates
+' only the control that has focus.
 Partial Class EasyRayMg
+
+    ''' <summary>
+    ''' Called by Mono's Form as it closes: no child is validated, so no bound text box keeps it open.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
 
     ''' <summary>
     ''' Writes the text of each bound text box into its bound row, as their validation does on .NET.

@@ -54,5 +54,12 @@ Public Module StartTests
         form.MenuToolStripMenuItem.PerformClick()
         Pump(200)
         Check(form.IsDisposed, "the main window is closed")
+        ' A datalogger row leaves uSvh and mRh empty, which their numeric columns can't take.
+        form = StartForm()
+        Send(form.ButtonReadDatalogger, "MiniGeiger datalogger <1>" & vbCrLf & "CPMLG: 15;" & vbCrLf & "EOF" & vbCrLf)
+        Check(Pump(3000, Function() form.ButtonReadDatalogger.Text = "Start Datalogger Read"), "the dump did not end")
+        form.MenuToolStripMenuItem.PerformClick()
+        Pump(200)
+        Check(form.IsDisposed, "the main window is closed after a datalogger read")
     End Sub
 End Module
